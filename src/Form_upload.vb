@@ -1,0 +1,3 @@
+Public Class Form_upload
+
+End Class

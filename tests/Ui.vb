@@ -1,0 +1,60 @@
+' Drives the real windows as a user does: pumps the message loop with a bounded wait, and answers
+' the modal window (the file dialog or a message box) that an action opens.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Ui
+    Const BoundMilliseconds As Integer = 10000
+
+    ' The upload window that Form1 reaches through its default instance.
+    ReadOnly Property Upload As IntHexUp.Form_upload
+        Get
+            Return IntHexUp.My.MyProject.Forms.Form_upload
+        End Get
+    End Property
+
+    Function ShowMain() As IntHexUp.Form1
+        Dim main As New IntHexUp.Form1()
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ' Pumps events until done() holds or the bound runs out, and returns done().
+    Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
+        Dim clock = Diagnostics.Stopwatch.StartNew()
+        Do Until done() OrElse clock.ElapsedMilliseconds > BoundMilliseconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(1)
+        Loop
+        Return done()
+    End Function
+
+    ' Runs action and confirms the modal window it opens with that window's accept button.
+    ' Returns the message box's text, "" for another window, or Nothing when none opened.
+    Function Answer(ByVal action As Action) As String
+        Dim message As String = Nothing
+        Dim watcher As New Timer With {.Interval = 100}
+        AddHandler watcher.Tick,
+            Sub()
+                Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                If modal Is Nothing Then Return
+                watcher.Stop()
+                Dim text = modal.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                message = If(text Is Nothing, "", text.GetValue(modal))
+                CType(modal.AcceptButton, Button).PerformClick()
+            End Sub
+        watcher.Start()
+        action()
+        watcher.Dispose()
+        Return message
+    End Function
+
+    ' Writes text to a new .hex file and opens it through Form1's File open dialog.
+    Function OpenHex(ByVal main As IntHexUp.Form1, ByVal text As String) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".hex")
+        IO.File.WriteAllText(path, text)
+        main.OpenFileDialog1.FileName = path
+        Assert.Equal("", Answer(Sub() main.btnload.PerformClick()))
+        Return path
+    End Function
+End Module
