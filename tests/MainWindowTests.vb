@@ -5,7 +5,7 @@ Public Class MainWindowTests
             Assert.Equal("IntHexUp 2.0", main.Text)
             Assert.Equal({9600, 19200, 38400, 57600, 115200, 256000}, main.cmbbaud.Items.Cast(Of Integer)())
             Assert.Equal("9600", main.cmbbaud.Text)
-            Assert.Equal(System.IO.Ports.SerialPort.GetPortNames(), main.cmbport.Items.Cast(Of String)())
+            Assert.Equal({"COM1", "COM2"}, main.cmbport.Items.Cast(Of String)())
             Assert.Equal(0, main.cmbport.SelectedIndex)
             Assert.False(main.btnDisconnect.Enabled)
         End Using

@@ -12,11 +12,26 @@ Module Ui
         End Get
     End Property
 
+    ' Opens a new main window beside a new upload window.
     Function ShowMain() As IntHexUp.Form1
+        IntHexUp.My.MyProject.Forms.Form_upload = Nothing
         Dim main As New IntHexUp.Form1()
         main.Show()
         Application.DoEvents()
         Return main
+    End Function
+
+    Function ConnectMain() As IntHexUp.Form1
+        Dim main = ShowMain()
+        main.btnconnect.PerformClick()
+        Assert.True(main.SerialPort1.IsOpen)
+        Return main
+    End Function
+
+    ' Catches what the port stand-in's board prints on standard output from now on.
+    Function CatchBoard() As IO.StringWriter
+        CatchBoard = New IO.StringWriter()
+        Console.SetOut(CatchBoard)
     End Function
 
     ' Pumps events until done() holds or the bound runs out, and returns done().
@@ -49,9 +64,12 @@ Module Ui
         Return message
     End Function
 
-    ' Writes text to a new .hex file and opens it through Form1's File open dialog.
+    ' Writes text to a .hex file alone in a new folder and opens it through Form1's File open
+    ' dialog. Alone, since Mono's dialog can deadlock when it is confirmed while it makes thumbnails
+    ' of the pictures in a folder.
     Function OpenHex(ByVal main As IntHexUp.Form1, ByVal text As String) As String
-        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".hex")
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N")))
+        Dim path = IO.Path.Combine(folder.FullName, "test.hex")
         IO.File.WriteAllText(path, text)
         main.OpenFileDialog1.FileName = path
         Assert.Equal("", Answer(Sub() main.btnload.PerformClick()))
