@@ -103,6 +103,8 @@ hiba:
 
         On Error GoTo hiba
 
+        SerialPort1.Write(txtsend.Text & Chr(13))
+
         Exit Sub
 
 hiba:

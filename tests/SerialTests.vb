@@ -54,6 +54,20 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub Send_WritesLineWhenConnectedAndShowsErrorWhenNot()
+        Dim board = CatchBoard()
+        Using main = ConnectMain()
+            main.txtsend.Text = "hello"
+            main.btnsend.PerformClick()
+            Assert.True(WaitFor(Function() main.Rtbreceived.Text = "Z"))
+            Assert.Equal("hello Z" & vbLf, board.ToString().Replace(vbCr, ""))
+            main.btnDisconnect.PerformClick()
+            Assert.Equal("The port is closed.", Answer(Sub() main.btnsend.PerformClick()))
+            Assert.Equal("hello Z" & vbLf, board.ToString().Replace(vbCr, ""))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Upload_SendsEachLineOnY()
         Dim board = CatchBoard()
         Using main = ConnectMain()
