@@ -221,7 +221,7 @@ Partial Class Form1
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(42, 15)
         Me.Label2.TabIndex = 24
-        Me.Label2.Text = "Port:"
+        Me.Label2.Text = "Baud:"
         '
         'Label3
         '
@@ -231,7 +231,7 @@ Partial Class Form1
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(42, 15)
         Me.Label3.TabIndex = 25
-        Me.Label3.Text = "Baud:"
+        Me.Label3.Text = "Port:"
         '
         'Label4
         '

@@ -390,7 +390,7 @@ hiba:
         Dim c As String
         Dim cd As String
         Dim calculated_value As Int64
-        Dim str As Byte
+        Dim str As Integer
         calculated_value = 0
         replace_string = TextBox5.Text
 

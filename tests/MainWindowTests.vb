@@ -30,6 +30,7 @@ Public Class MainWindowTests
     <InlineData("A1B2C3D4E5F600010203", "A1B2C3D4E5F60001020335")>
     <InlineData("F1", "F10F")>
     <InlineData("0100F", "0100FFF")>
+    <InlineData("", "00")>
     Public Sub Calc_AppendsTwosComplementChecksum(ByVal data As String, ByVal expected As String)
         Using main = ShowMain()
             main.TextBox5.Text = data
