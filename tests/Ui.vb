@@ -34,18 +34,21 @@ Module Ui
         Console.SetOut(CatchBoard)
     End Function
 
-    ' Pumps events until done() holds or the bound runs out, and returns done().
+    ' Pumps events until done() holds or the bound runs out, and returns done(). A message box that
+    ' opens meanwhile is closed and fails the test.
     Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
         Dim clock = Diagnostics.Stopwatch.StartNew()
-        Do Until done() OrElse clock.ElapsedMilliseconds > BoundMilliseconds
-            Application.DoEvents()
-            Threading.Thread.Sleep(1)
-        Loop
+        Assert.Null(Answer(Sub()
+                               Do Until done() OrElse clock.ElapsedMilliseconds > BoundMilliseconds
+                                   Application.DoEvents()
+                                   Threading.Thread.Sleep(1)
+                               Loop
+                           End Sub))
         Return done()
     End Function
 
-    ' Runs action and confirms the modal window it opens with that window's accept button.
-    ' Returns the message box's text, "" for another window, or Nothing when none opened.
+    ' Runs action and confirms each modal window that opens meanwhile with its accept button.
+    ' Returns the first message box's text, "" for another window, or Nothing when none opened.
     Function Answer(ByVal action As Action) As String
         Dim message As String = Nothing
         Dim watcher As New Timer With {.Interval = 100}
@@ -53,9 +56,8 @@ Module Ui
             Sub()
                 Dim modal = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
                 If modal Is Nothing Then Return
-                watcher.Stop()
                 Dim text = modal.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                message = If(text Is Nothing, "", text.GetValue(modal))
+                If message Is Nothing Then message = If(text Is Nothing, "", text.GetValue(modal))
                 CType(modal.AcceptButton, Button).PerformClick()
             End Sub
         watcher.Start()
