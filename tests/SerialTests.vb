@@ -60,10 +60,10 @@ Public Class SerialTests
             main.txtsend.Text = "hello"
             main.btnsend.PerformClick()
             Assert.True(WaitFor(Function() main.Rtbreceived.Text = "Z"))
-            Assert.Equal("hello Z" & vbLf, board.ToString().Replace(vbCr, ""))
+            Assert.Equal("hello Z" & vbLf, board.ToString())
             main.btnDisconnect.PerformClick()
             Assert.Equal("The port is closed.", Answer(Sub() main.btnsend.PerformClick()))
-            Assert.Equal("hello Z" & vbLf, board.ToString().Replace(vbCr, ""))
+            Assert.Equal("hello Z" & vbLf, board.ToString())
         End Using
     End Sub
 
@@ -76,7 +76,7 @@ Public Class SerialTests
             Assert.True(Upload.Visible)
             Assert.True(WaitFor(Function() Upload.ProgressBar1.Value = 3 AndAlso Not main.Timer_Send.Enabled))
             Assert.Equal("3", Upload.Label_Yy.Text)
-            Assert.Equal(String.Join(vbLf, Record1 & " Y", Record2 & " Y", Record3 & " Y", ""), board.ToString().Replace(vbCr, ""))
+            Assert.Equal(String.Join(vbLf, Record1 & " Y", Record2 & " Y", Record3 & " Y", ""), board.ToString())
         End Using
     End Sub
 
@@ -86,7 +86,7 @@ Public Class SerialTests
         Using main = StartUploadWithBadRecord()
             Assert.True(WaitFor(Function() Val(Upload.Label_Zs.Text) >= 3))
             Assert.Equal(1, Upload.ProgressBar1.Value)
-            Assert.StartsWith(String.Join(vbLf, Record1 & " Y", BadRecord & " Z", BadRecord & " Z", BadRecord & " Z"), board.ToString().Replace(vbCr, ""))
+            Assert.StartsWith(String.Join(vbLf, Record1 & " Y", BadRecord & " Z", BadRecord & " Z", BadRecord & " Z"), board.ToString())
             main.Button_uplstop.PerformClick()
             WaitFor(Function() Not main.Timer_Send.Enabled)
         End Using

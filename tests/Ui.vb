@@ -28,9 +28,10 @@ Module Ui
         Return main
     End Function
 
-    ' Catches what the port stand-in's board prints on standard output from now on.
+    ' Catches what the port stand-in's board prints on standard output from now on, a line ending
+    ' with LF.
     Function CatchBoard() As IO.StringWriter
-        CatchBoard = New IO.StringWriter()
+        CatchBoard = New IO.StringWriter() With {.NewLine = vbLf}
         Console.SetOut(CatchBoard)
     End Function
 
