@@ -155,10 +155,13 @@ hiba:
                 Timer_Send.Interval = 50
                 Timer_Send.Enabled = True
             End If
-            ' "Z" resends whatever hexcommand holds, without moving lx.
+            ' "Z" reads the line last sent again, as a timer retry does, and resends it without
+            ' moving lx.
             If Mid(text, 1, 1) = "Z" Then
                 zs = zs + 1
                 Form_upload.Label_Zs.Text = zs
+                lx = lx - 1
+                read_hexcommand()
                 send_hexcommand()
                 ts = ts + 1
                 Form_upload.Label_Ts.Text = ts

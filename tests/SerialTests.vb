@@ -93,6 +93,20 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub UploadWithBadFirstRecord_ResendsItOnZ()
+        Dim board = CatchBoard()
+        Using main = ConnectMain()
+            OpenHex(main, BadRecord & vbCrLf & Record3 & vbCrLf)
+            main.btnupload.PerformClick()
+            ' With the retry timer off, only "Z" has the line sent again.
+            main.Timer_Send.Enabled = False
+            Assert.True(WaitFor(Function() Val(Upload.Label_Zs.Text) >= 3))
+            Assert.StartsWith(String.Join(vbLf, BadRecord & " Z", BadRecord & " Z", BadRecord & " Z"), board.ToString())
+            main.Button_uplstop.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CloseUpload_HidesUploadWindowAndStopsSending()
         Dim board = CatchBoard()
         Using main = StartUploadWithBadRecord()
