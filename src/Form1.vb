@@ -271,12 +271,13 @@ hiba:
                 Dim c As Double
 
                 Form_upload.ListBox1.Items.Clear()
+                hexcommand = ""
                 For c = 1 To Len(SourceText)
                     schar = Mid(SourceText, c, 1)
 
                     hexcommand = hexcommand & schar
                     ' The LF is appended before this test, so each stored line ends with it. Text
-                    ' after the last LF is never stored.
+                    ' after the last LF is stored after the loop.
                     If schar = Chr(10) Then
                         Form_upload.ListBox1.Items.Add(hexcommand)
                         hexcommand = ""
@@ -285,6 +286,8 @@ hiba:
                         lines = lines + 1
                     End If
                 Next c
+                If hexcommand <> "" Then Form_upload.ListBox1.Items.Add(hexcommand)
+                hexcommand = ""
 
                 Form_upload.text_totalnum.Text = Form_upload.ListBox1.Items.Count()
                 ' One progress step per stored line; each "Y" adds one.

@@ -15,6 +15,9 @@ Public Class MainWindowTests
     Public Sub FileOpen_ShowsFileAndSplitsItIntoLines()
         Dim text = ":0100000001FE" & vbCrLf & ":00000001FF" & vbCrLf
         Using main = ShowMain()
+            ' The last line is stored without a line ending too, and not carried on to the next file.
+            OpenHex(main, text.TrimEnd())
+            Assert.Equal({":0100000001FE" & vbCrLf, ":00000001FF"}, Upload.ListBox1.Items.Cast(Of String)())
             Dim path = OpenHex(main, text)
             Assert.Equal(path, main.TextBox1.Text)
             Assert.Equal(text.Replace(vbCr, ""), main.rtbfile.Text.Replace(vbCr, ""))
