@@ -297,6 +297,7 @@ hiba:
             Catch Ex As Exception
 
                 Me.Text = "Error"
+                MsgBox(Ex.Message)
 
             End Try
 
@@ -304,8 +305,8 @@ hiba:
     End Sub
 
     ''' <summary>
-    ''' btnupload_Click_1 also handles this click; it enters upload mode too and shows the upload
-    ''' form on top.
+    ''' btnupload_Click_1 also handles this click after this one; it turns the timer on if upload
+    ''' mode was entered and shows the upload form on top.
     ''' </summary>
     Private Sub BtnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnupload.Click
         On Error GoTo hiba
@@ -481,8 +482,8 @@ hiba:
 
     Private Sub btnupload_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnupload.Click
         x = 0
-        upload_mode = 1
-        Timer_Send.Enabled = True
+        ' BtnUpload_Click has run first and left upload mode if it failed.
+        If upload_mode = 1 Then Timer_Send.Enabled = True
 
         Form_upload.Show()
         Form_upload.TopMost = True
