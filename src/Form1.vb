@@ -395,19 +395,17 @@ hiba:
         On Error GoTo hiba
 
         Dim c As String
-        Dim cd As String
         Dim calculated_value As Int64
-        Dim str As Integer
+        Dim pos As Integer
         calculated_value = 0
         replace_string = TextBox5.Text
 
         ' Bytes are read as hex digit pairs. With an odd length the last single digit is skipped,
         ' and an empty or one-digit entry gives checksum 00.
-        For str = 1 To Len(replace_string) - 1 Step 2
-            c = Mid(replace_string, str, 2)
+        For pos = 1 To Len(replace_string) - 1 Step 2
+            c = Mid(replace_string, pos, 2)
 
-            cd = Val("&H" & c & "&")
-            calculated_value = calculated_value + Val(cd)
+            calculated_value = calculated_value + Val("&H" & c & "&")
             ' Reducing after each byte keeps the sum in 0..255, the same as summing modulo 256.
             If calculated_value > 255 Then calculated_value = calculated_value - 256
         Next
