@@ -134,8 +134,8 @@ hiba:
         ' DataReceived is raised on a worker thread, and controls may only be touched on the UI
         ' thread, so the call is re-run there through Invoke.
         If Me.Rtbreceived.InvokeRequired Then
-            Dim x As New SetTextCallback(AddressOf ReceivedText)
-            Me.Invoke(x, New Object() {(text)})
+            Dim callback As New SetTextCallback(AddressOf ReceivedText)
+            Me.Invoke(callback, New Object() {text})
         Else
 
             ' Only the first character of each received chunk is tested. "Y" acknowledges the
