@@ -103,7 +103,7 @@ hiba:
 
         On Error GoTo hiba
 
-        SerialPort1.Write(txtsend.Text & Chr(13))
+        SerialPort1.Write(txtsend.Text & vbCr)
 
         Exit Sub
 
@@ -184,7 +184,7 @@ hiba:
 
         If upload_mode = 1 Then
             ' Stored lines keep the file's own line ending, and CR is sent after it.
-            SerialPort1.Write(hexcommand & Chr(13))
+            SerialPort1.Write(hexcommand & vbCr)
 
         End If
 
@@ -278,7 +278,7 @@ hiba:
                     hexcommand = hexcommand & schar
                     ' The LF is appended before this test, so each stored line ends with it. Text
                     ' after the last LF is stored after the loop.
-                    If schar = Chr(10) Then
+                    If schar = vbLf Then
                         Form_upload.ListBox1.Items.Add(hexcommand)
                         hexcommand = ""
                     End If

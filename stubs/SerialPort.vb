@@ -50,7 +50,7 @@ Namespace Global.System.IO.Ports
         Public Sub Write(ByVal text As String)
             If Not IsOpen Then Throw New InvalidOperationException("The port is closed.")
             SyncLock answered
-                Dim lines = (unfinished & text).Split(ChrW(13), ChrW(10))
+                Dim lines = (unfinished & text).Split(ControlChars.Cr, ControlChars.Lf)
                 unfinished = lines(lines.Length - 1)
                 For Each line In lines.Take(lines.Length - 1).Where(Function(l) l <> "")
                     Dim answer = If(IsRecord(line), "Y", "Z")
