@@ -287,7 +287,6 @@ hiba:
                     End If
                 Next c
                 If hexcommand <> "" Then Form_upload.ListBox1.Items.Add(hexcommand)
-                hexcommand = ""
 
                 Form_upload.text_totalnum.Text = Form_upload.ListBox1.Items.Count()
                 ' One progress step per stored line; each "Y" adds one.
